@@ -8,6 +8,7 @@ Namespace ASP
 
     Public Class collection_cashcollection_aspx
         Inherits Global.Collection_CashCollection
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
