@@ -10,6 +10,7 @@ WEB_PORT=${WEB_PORT:-8080}
 FASTCGI_PORT=${FASTCGI_PORT:-9000}
 mkdir -p "$run/tmp"
 
+"$root/scripts/stop.sh"
 pg_ctlcluster 15 main start 2>/dev/null || pg_ctlcluster 15 main status >/dev/null
 psql_admin() { runuser -u postgres -- psql -v ON_ERROR_STOP=1 -q "$@"; }
 [ "${1:-}" != "--fresh" ] || psql_admin -c "DROP DATABASE IF EXISTS cas WITH (FORCE)"
@@ -22,7 +23,6 @@ fi
 [ -f "$root/src/bin/App.dll" ] || dotnet build "$root/src/App.vbproj" -nologo -v q
 [ -d "$root/src/node_modules/jquery-ui" ] || (cd "$root/src" && npm ci --no-audit --no-fund)
 
-"$root/scripts/stop.sh" 2>/dev/null || true
 nohup fastcgi-mono-server4 /applications=/:"$root/src/" /socket=tcp:127.0.0.1:"$FASTCGI_PORT" > "$run/fastcgi.log" 2>&1 &
 echo $! > "$run/fastcgi.pid"
 theme=$root/src/node_modules/jquery-ui/dist/themes/cupertino

@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Net
 Imports System.Text
 Imports System.Text.RegularExpressions
-Imports System.Web
 Imports System.Web.Script.Serialization
 
 ' A browser's session on the running host (WEB_PORT, default 8080): its cookies, and the page's form as a browser posts it.
@@ -58,18 +57,20 @@ Public Class WebSession
         For Each sel As Match In Regex.Matches(Html, "<select name=""([^""]+)""[\s\S]*?</select>")
             Dim chosen = Regex.Match(sel.Value, "<option selected=""selected"" value=""([^""]*)""")
             If Not chosen.Success Then chosen = Regex.Match(sel.Value, "<option value=""([^""]*)""")
-            fields(sel.Groups(1).Value) = HttpUtility.HtmlDecode(chosen.Groups(1).Value)
+            fields(sel.Groups(1).Value) = WebUtility.HtmlDecode(chosen.Groups(1).Value)
         Next
         For Each area As Match In Regex.Matches(Html, "<textarea name=""([^""]+)""[^>]*>([^<]*)</textarea>")
-            fields(area.Groups(1).Value) = HttpUtility.HtmlDecode(area.Groups(2).Value)
+            fields(area.Groups(1).Value) = WebUtility.HtmlDecode(area.Groups(2).Value)
         Next
         Return fields
     End Function
 
+    ' WebUtility, not System.Web's HttpUtility: under Mono that turns this process to the web configuration,
+    ' and the data layer's tests lose the connection string of Tests.dll.config.
     Public Shared Function Attributes(tag As String) As Dictionary(Of String, String)
         Dim attrs As New Dictionary(Of String, String)
         For Each attr As Match In Regex.Matches(tag, "([\w-]+)=""([^""]*)""")
-            If Not attrs.ContainsKey(attr.Groups(1).Value) Then attrs(attr.Groups(1).Value) = HttpUtility.HtmlDecode(attr.Groups(2).Value)
+            If Not attrs.ContainsKey(attr.Groups(1).Value) Then attrs(attr.Groups(1).Value) = WebUtility.HtmlDecode(attr.Groups(2).Value)
         Next
         Return attrs
     End Function
