@@ -10,8 +10,7 @@ Public Class PageTests
         Assert.Equal(Net.HttpStatusCode.Found, anonymous.Status)
         Assert.Equal("/Login.aspx", anonymous.Location)
 
-        Dim web = WebSession.SignedIn()
-        web.Request(WebSession.PagePath)
+        Dim web = WebSession.OnPage()
         Assert.Equal(Net.HttpStatusCode.OK, web.Status)
         Assert.StartsWith("000101,", web.BillNos())
         Assert.Contains(",000201,", web.BillNos())
@@ -39,8 +38,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub SearchesByDatesAndBillNo()
-        Dim web = WebSession.SignedIn()
-        web.Request(WebSession.PagePath)
+        Dim web = WebSession.OnPage()
         Dim fields = web.FormFields()
         fields("txtFDate") = Date.Today.AddDays(1).ToString("dd/MM/yyyy")
         web.PostBack("btnShow", fields)
@@ -61,8 +59,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub ModuleChoiceFillsItsOutletsAndFiltersByOutlet()
-        Dim web = WebSession.SignedIn()
-        web.Request(WebSession.PagePath)
+        Dim web = WebSession.OnPage()
         Dim fields = web.FormFields()
         fields("ddlModl") = "PH"
         web.PostBack("ddlModl", fields)
@@ -78,8 +75,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub ClearResetsTheFilters()
-        Dim web = WebSession.SignedIn()
-        web.Request(WebSession.PagePath)
+        Dim web = WebSession.OnPage()
         Dim fields = web.FormFields()
         fields("txtbillno") = "301"
         fields("txtPatientName") = "anil"
@@ -122,8 +118,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub CancelAnswersItsWarning()
-        Dim web = WebSession.SignedIn()
-        web.Request(WebSession.PagePath)
+        Dim web = WebSession.OnPage()
         Dim fields = web.FormFields()
         fields("hfreason") = "Duplicate bill"
         web.PostBack("btDeleteBillDetl", fields)

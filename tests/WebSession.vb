@@ -19,6 +19,13 @@ Public Class WebSession
         Return session
     End Function
 
+    ' Signed in, with the page opened.
+    Public Shared Function OnPage() As WebSession
+        Dim session = SignedIn()
+        session.Request(PagePath)
+        Return session
+    End Function
+
     Public Function Request(path As String, Optional body As String = Nothing, Optional contentType As String = "application/x-www-form-urlencoded") As String
         Dim req = CType(WebRequest.Create(BaseUrl & path), HttpWebRequest)
         req.CookieContainer = cookies
