@@ -1,5 +1,6 @@
 Imports Cylaza.Mediware.CAS.Core
 Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.SqlDataLayer
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -45,6 +46,13 @@ Public Class DataLayerTests
         Dim bll As New IPAdmissionBLL
         Assert.Equal("", bll.CheckCashLimit(2500, "B", "IP0001", "HO1", 2500))
         Assert.Contains("5000.00", bll.CheckCashLimit(2500, "B", "IP0001", "HO1", 2501))
+    End Sub
+
+    <Fact>
+    Public Sub AddRightOnlyFromTheUsersRow()
+        Dim dal As New UserProfileDAL
+        Assert.True(dal.GetUserRightsByUniqueid("CASH1", "CL", "CASHCOLLECTION", "HO1").Add)
+        Assert.False(dal.GetUserRightsByUniqueid("CLERK1", "CL", "CASHCOLLECTION", "HO1").Add)
     End Sub
 
     <Fact>

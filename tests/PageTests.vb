@@ -126,6 +126,14 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub CloseButtonClosesInsteadOfPosting()
+        Dim web = WebSession.OnPage()
+        Assert.Contains("name=""CloseButton""", web.Html)
+        Assert.Contains("$('#CloseButton').attr('onclick', 'CloseWindow(); return false;');", web.Html)
+        Assert.Contains("function CloseWindow() {", web.Html)
+    End Sub
+
+    <Fact>
     Public Sub CheckCashlimitAnswersWithinAndOver()
         Dim web = WebSession.SignedIn()
         Dim args = Function(cash As String) New With {.paramData = New Dictionary(Of String, String) From {{"cash", cash}, {"ipno", "IP0001"}, {"hocode", "HO1"}, {"prevcash", "0"}}}
