@@ -27,6 +27,7 @@ nohup fastcgi-mono-server4 /applications=/:"$root/src/" /socket=tcp:127.0.0.1:"$
 echo $! > "$run/fastcgi.pid"
 theme=$root/src/node_modules/jquery-ui/dist/themes/cupertino
 cat > "$run/nginx.conf" <<CONF
+user $(id -un) $(id -gn);
 pid $run/nginx.pid;
 error_log $run/nginx-error.log;
 events {}

@@ -20,6 +20,11 @@ Public Class PageTests
         Assert.Equal("Y", web.Value("hdnBillPrint"))
         Assert.Equal("2", web.Value("hdnDecimal"))
         Assert.Contains("ChangeOutlet();", web.Html)
+        ' What the page's head links is served: the script its dialogs run on, and the icon.
+        For Each linked In {"node_modules/jquery/dist/jquery.min.js", "node_modules/jquery-ui/dist/jquery-ui.min.js", "Img/favicon.ico"}
+            web.Request(linked)
+            Assert.Equal(Net.HttpStatusCode.OK, web.Status)
+        Next
     End Sub
 
     <Fact>
