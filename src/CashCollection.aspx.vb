@@ -254,7 +254,7 @@ Public Class Collection_CashCollection
             End If
 
             dtBillColl = objCollection.GetBills(dtStartDate, dtToDate, sModule, sBillNo, sPatientname, "", strSQLQueryWhere, sMRNO)
-            If IsNothing(dtBillColl) Or dtBillColl.Rows.Count = 0 Then
+            If IsNothing(dtBillColl) OrElse dtBillColl.Rows.Count = 0 Then
                 rptCollection.DataSource = New DataTable
                 rptCollection.DataBind()
                 txtbillno.Focus()
@@ -269,6 +269,7 @@ Public Class Collection_CashCollection
         Catch ex As Exception
             Dim gen As New GenFunction
             gen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to load data');", False)
         End Try
     End Sub
 
@@ -413,6 +414,11 @@ Public Class Collection_CashCollection
         End If
 
         Try
+            Dim userprofileDAL As New UserProfileDAL
+            If Not userprofileDAL.GetUserRightsByUniqueid(sUSCode, "CL", "CASHCOLLECTION", Session("HoCode")).Add Then
+                RunScript("ShowError('Warning','User has no rights to collect cash');", False)
+                Exit Sub
+            End If
             If hdnUserShift.Value = "Y" Then
                 Dim checkUserShift As String = ""
                 Dim objBilling As New BillingBLL
@@ -522,6 +528,7 @@ Public Class Collection_CashCollection
         Catch ex As Exception
             Dim gen As New GenFunction
             gen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to save data');", False)
         End Try
     End Sub
 
@@ -610,7 +617,7 @@ Public Class Collection_CashCollection
         Catch ex As Exception
             result.Add("msg", "")
             genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return result
         End Try
     End Function
 

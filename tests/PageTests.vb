@@ -96,9 +96,8 @@ Public Class PageTests
         Assert.Contains("000101", web.BillNos())
     End Sub
 
-    <Fact>
-    Public Sub CollectsABillOnce()
-        Dim web = WebSession.SignedIn()
+    ' What the payment entry posts for bill 000102, paid 750 in cash, on the page the user opened at counter OPC1.
+    Private Function CashPaymentOf000102(web As WebSession) As Dictionary(Of String, String)
         web.Request("OP/OPAjaxRequest.aspx?ReqType=OP_SetMHCode&MH_Code=HO1&cncode=OPC1")
         web.Request(WebSession.PagePath)
         Dim row = Regex.Match(web.Html, "<tr title=""Click to collect cash"">(?:(?!</tr>)[\s\S])*000102[\s\S]*?</tr>").Value
@@ -112,6 +111,23 @@ Public Class PageTests
         For Each name In {"hfbalancecashreturn", "hfbmncheque", "hfbmncard", "hdnSwipeCode"}
             fields(name) = "0"
         Next
+        Return fields
+    End Function
+
+    <Fact>
+    Public Sub CollectsABillOnce()
+        ' The save button posted by a user without the add right, whose page disables it, collects nothing.
+        Dim clerk = WebSession.SignedIn("CLERK1")
+        clerk.PostBack("btnSave", CashPaymentOf000102(clerk))
+        Assert.Equal("User has no rights to collect cash", clerk.ShownMessage())
+
+        Dim web = WebSession.SignedIn()
+        Dim fields = CashPaymentOf000102(web)
+        Dim unreadable As New Dictionary(Of String, String)(fields)
+        unreadable("hfbmncash") = ""
+        web.PostBack("btnSave", unreadable)
+        Assert.Equal("Failed to save data", web.ShownMessage())
+
         web.PostBack("btnSave", New Dictionary(Of String, String)(fields))
         Assert.Equal("Cash collected successfully", web.ShownMessage())
         Assert.Contains("ShowPrintDialogwithDigital('" & fields("hdnBMC_SLNO") & "','Y'", web.Html)
