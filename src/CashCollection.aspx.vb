@@ -89,7 +89,6 @@ Public Class Collection_CashCollection
     Protected WithEvents updPanel1 As Global.System.Web.UI.UpdatePanel
     Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
 
-    Dim _dtDenominations As New DataTable
     Dim dStartDate As Date = Date.Today
     Dim genFun As New GenFunction
 
@@ -355,8 +354,6 @@ Public Class Collection_CashCollection
         Try
             Dim objInsurance As New InsuranceBLL
             dtcounters = objInsurance.GetCounters("" & sMhCode & "")
-            Dim strCounter As String = ""
-            Dim iCommonCount As Integer = 0
             If dtcounters.Rows.Count > 0 Then
                 Sb.AppendLine("<div style='margin-top:15px'>")
                 Sb.AppendLine("<table class='W100'>")
@@ -393,7 +390,6 @@ Public Class Collection_CashCollection
         Dim objCollection As New CollectionBLL
         Dim dtCollection As DataTable
 
-        Dim dtBillColl As DataTable
         Dim dCollected As Double
         Dim bResult As Boolean
 
@@ -403,7 +399,6 @@ Public Class Collection_CashCollection
         Dim dtToDate As Date
         Dim sModule As String = ""
         Dim objColl As New BillCollectionDto
-        dtBillColl = New DataTable
         Dim sCNCode = CType(Session("OpCounter"), String)
         Dim sUSCode = CType(Session("UserCode"), String)
         Dim dCashcollected As Double
@@ -602,7 +597,6 @@ Public Class Collection_CashCollection
 
     <WebMethod()>
     Public Shared Function CheckCashlimit(ByVal paramData As Dictionary(Of String, String)) As Dictionary(Of String, String)
-        Dim objPharmacyBLL As New PharmacyBLL
         Dim result As New Dictionary(Of String, String)
         Dim genfun As New GenFunction
         Try
@@ -632,9 +626,6 @@ Public Class Collection_CashCollection
             Dim objmenu As New MenuBLL
 
             Dim dtUserRights As New DataTable
-            Dim dtUserChildRights As New DataTable
-            Dim sbHTML As New StringBuilder
-            Dim sIGRPCode As String = ""
             Dim userprofileDAL As New UserProfileDAL
             Dim rights As New UserRightsDto
             rights = userprofileDAL.GetUserRightsByUniqueid(Session("UserCode"), "CL", "CASHCOLLECTION", Session("HoCode"))
