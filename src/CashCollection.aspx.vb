@@ -221,7 +221,7 @@ Public Class Collection_CashCollection
             End If
 
             If txtPatientName.Value <> "" Then
-                sPatientname = txtPatientName.Value.ToString().Trim().ToUpper
+                sPatientname = txtPatientName.Value.Trim().ToUpper
             End If
 
             If txtbillno.Value <> "" Then
